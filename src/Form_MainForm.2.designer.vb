@@ -1,0 +1,51 @@
+Partial Class Form_MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button_CloseBox As System.Windows.Forms.Button
+    Friend WithEvents Label_Blocking As System.Windows.Forms.Label
+    Friend WithEvents Label_DemoMode As System.Windows.Forms.Label
+    Friend WithEvents Button_Exit As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_ShutDown As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Button_Licences As System.Windows.Forms.Button
+    Friend WithEvents Label_LogT As System.Windows.Forms.Label
+    Friend WithEvents Label_Destination1T As System.Windows.Forms.Label
+    Friend WithEvents Label_Destination2T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source1T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source2T As System.Windows.Forms.Label
+    Friend WithEvents Label_Heading As System.Windows.Forms.Label
+    Friend WithEvents Label_Source3T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source4T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source5T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source6T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source7T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source10T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source8T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source9T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source14T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source13T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source12T As System.Windows.Forms.Label
+    Friend WithEvents Label_Source11T As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Destination1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Destination1Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source11Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source1Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Destination2Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source2Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source3Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source4Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source8Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source6Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source5Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source10Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source9Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source7Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source12Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source13Date As System.Windows.Forms.Label
+    Friend WithEvents Label_Source14Date As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Source14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_lock As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_UnlockLog As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_SelFound As System.Windows.Forms.Label
+End Class

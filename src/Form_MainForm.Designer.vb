@@ -1,0 +1,52 @@
+Partial Class Form_MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label_Source6 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source5 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source4 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source2 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Destination2 As System.Windows.Forms.Label
+    Friend WithEvents Label_Destination1 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_Source9ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source9 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button_Source9 As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Source9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Source9 As System.Windows.Forms.Label
+    Friend WithEvents Button_Log As System.Windows.Forms.Button
+    Friend WithEvents TextBox_Log As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Source14 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_Source14ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source13ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source12ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source10ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source11ON As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source13 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source12 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Source11 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_Source13 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Source12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Source11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Source10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Source14 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source13 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source12 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source11 As System.Windows.Forms.Label
+    Friend WithEvents Label_Source10 As System.Windows.Forms.Label
+    Friend WithEvents Button_Source14 As System.Windows.Forms.Button
+    Friend WithEvents Button_Source13 As System.Windows.Forms.Button
+    Friend WithEvents Button_Source12 As System.Windows.Forms.Button
+    Friend WithEvents Button_Source11 As System.Windows.Forms.Button
+    Friend WithEvents Button_Source10 As System.Windows.Forms.Button
+    Friend WithEvents Label_Big As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label_LastBackup As System.Windows.Forms.Label
+    Friend WithEvents Button_ResetSpecial As System.Windows.Forms.Button
+    Friend WithEvents Button_ServerAdmin As System.Windows.Forms.Button
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents Label_RemoveBackupList As System.Windows.Forms.Label
+    Friend WithEvents Label_Users As System.Windows.Forms.Label
+    Friend WithEvents Label_Licence As System.Windows.Forms.Label
+End Class
