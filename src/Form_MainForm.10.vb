@@ -59,12 +59,12 @@ Partial Public Class Form_MainForm
         DataChangeFlag = True
     End Sub
 
-    Private Sub TextBox_Destination1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_Destination1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Destination1.TextChanged
         ResultMessage(TextBox_Destination1.Text, 1, 4)
         DataChangeFlag = True
     End Sub
 
-    Private Sub TextBox_Destination1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_Destination1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Destination1.Click
         ResultMessage(TextBox_Destination1.Text, 1, 3)
         DataChangeFlag = True
     End Sub
@@ -226,27 +226,27 @@ Partial Public Class Form_MainForm
         Label_Big.Show()
 
         If Colour = 1 Then
-            Xxstr = SysPath + "\button753-40green.jpg"
+            Xxstr = System.IO.Path.Combine(SysPath, "button753-40green.jpg")
             Label_Big.Image = Image.FromFile(Xxstr)
         End If
 
         If Colour = 2 Then
-            Xxstr = SysPath + "\button753-40red.jpg"
+            Xxstr = System.IO.Path.Combine(SysPath, "button753-40red.jpg")
             Label_Big.Image = Image.FromFile(Xxstr)
         End If
 
         If Colour = 3 Then
-            Xxstr = SysPath + "\button753-40blue.jpg"
+            Xxstr = System.IO.Path.Combine(SysPath, "button753-40blue.jpg")
             Label_Big.Image = Image.FromFile(Xxstr)
         End If
 
         If Colour = 4 Then
-            Xxstr = SysPath + "\button753-40yellow.jpg"
+            Xxstr = System.IO.Path.Combine(SysPath, "button753-40yellow.jpg")
             Label_Big.Image = Image.FromFile(Xxstr)
         End If
 
         If Colour = 5 Then
-            Xxstr = SysPath + "\button753-40brown.jpg"
+            Xxstr = System.IO.Path.Combine(SysPath, "button753-40brown.jpg")
             Label_Big.Image = Image.FromFile(Xxstr)
         End If
 
@@ -674,90 +674,90 @@ Partial Public Class Form_MainForm
 
     Private Sub Button_Load_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Load.MouseHover
 
-        Xxstr = SysPath + "\button128-32yellowB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
         Button_Load.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Load_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Load.MouseLeave
 
-        Xxstr = SysPath + "\button128-32yellow.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
         Button_Load.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Save_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.MouseHover
 
-        Xxstr = SysPath + "\button128-32yellowB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
         Button_Save.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Save_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.MouseLeave
 
-        Xxstr = SysPath + "\button128-32yellow.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
         Button_Save.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Test_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Test.MouseHover
 
-        Xxstr = SysPath + "\button128-32yellowB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
         Button_Test.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Test_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Test.MouseLeave
 
-        Xxstr = SysPath + "\button128-32yellow.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
         Button_Test.Image = Image.FromFile(Xxstr)
 
     End Sub
     Private Sub Button_ResetSpecial_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetSpecial.MouseHover
 
-        Xxstr = SysPath + "\button128-32blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
         Button_ResetSpecial.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_ResetSpecial_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetSpecial.MouseLeave
 
-        Xxstr = SysPath + "\button128-32blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
         Button_ResetSpecial.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_ReinstallServer_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ReinstallServer.MouseHover
 
-        Xxstr = SysPath + "\button128-32blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
         Button_ReinstallServer.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_ReinstallServer_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ReinstallServer.MouseLeave
 
-        Xxstr = SysPath + "\button128-32blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
         Button_ReinstallServer.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_ServerAdmin_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ServerAdmin.MouseHover
 
-        Xxstr = SysPath + "\button128-32blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
         Button_ServerAdmin.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_ServerAdmin_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ServerAdmin.MouseLeave
 
-        Xxstr = SysPath + "\button128-32blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
         Button_ServerAdmin.Image = Image.FromFile(Xxstr)
 
     End Sub
 
     Private Sub Button_Licences_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Licences.MouseHover
 
-        Xxstr = SysPath + "\button128-32redB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32redB.jpg")
         Button_Licences.Image = Image.FromFile(Xxstr)
 
     End Sub

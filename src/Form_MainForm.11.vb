@@ -7,12 +7,12 @@ Partial Public Class Form_MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Images are reloaded from SysPath on every mouse event. SysPath must hold the folder without
-    ''' a trailing backslash, because "\" is added before the file name. Bitmap.FromFile throws if
-    ''' the file is missing.
+    ''' Images are reloaded from SysPath on every mouse event. Path.Combine joins the folder and
+    ''' the file name with the separator of the system. Bitmap.FromFile throws if the file is
+    ''' missing.
     ''' </summary>
     Private Sub Button_Licences_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Licences.MouseLeave
-        Xxstr = SysPath + "\button128-32red.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32red.jpg")
         Button_Licences.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
@@ -21,12 +21,12 @@ Partial Public Class Form_MainForm
     ''' the pointer is over the control, and the plain file is put back on leave.
     ''' </summary>
     Private Sub CheckBox_ShutDown_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_ShutDown.MouseHover
-        Xxstr = SysPath + "\button128-32purpleB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
         CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub CheckBox_ShutDown_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_ShutDown.MouseLeave
-        Xxstr = SysPath + "\button128-32purple.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
         CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
@@ -35,32 +35,32 @@ Partial Public Class Form_MainForm
     ''' not change shape between states.
     ''' </summary>
     Private Sub Button_Exit_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Exit.MouseHover
-        Xxstr = SysPath + "\button128-64redB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-64redB.jpg")
         Button_Exit.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Exit_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Exit.MouseLeave
-        Xxstr = SysPath + "\button128-64red.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-64red.jpg")
         Button_Exit.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub CheckBox_Lock_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_lock.MouseHover
-        Xxstr = SysPath + "\button128-32purpleB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
         CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub CheckBox_Lock_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_lock.MouseLeave
-        Xxstr = SysPath + "\button128-32purple.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
         CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub CheckBox_UnlockLog_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_UnlockLog.MouseHover
-        Xxstr = SysPath + "\button128-32purpleB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
         CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub CheckBox_UnlockLog_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_UnlockLog.MouseLeave
-        Xxstr = SysPath + "\button128-32purple.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
         CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
@@ -69,172 +69,172 @@ Partial Public Class Form_MainForm
     ''' those two files changes every one of these buttons at once.
     ''' </summary>
     Private Sub Button_Log_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Log.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Log.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Log_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Log.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Log.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Destination1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination1.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Destination1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Destination1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination1.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Destination1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Destination2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination2.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Destination2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Destination2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination2.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Destination2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Source1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source1.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Source1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source1.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source2.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source2.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source3.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source3.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source3.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source3.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source4.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source4.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source4.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source4.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source5_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source5.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source5.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source5.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source5.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source6_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source6.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source6.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source6_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source6.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source6.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source7_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source7.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source7.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source7_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source7.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source7.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source8_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source8.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source8.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source8.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source8.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source9_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source9.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source9.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source9.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source9.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source10_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source10.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source10.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source10.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source10.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source11_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source11.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source11.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source11.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source11.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source12_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source12.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source12.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source12.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source12.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source13_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source13.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source13.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source13.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source13.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source14_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source14.MouseHover
-        Xxstr = SysPath + "\button24-22blueB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
         Button_Source14.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_source14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source14.MouseLeave
-        Xxstr = SysPath + "\button24-22blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         Button_Source14.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
@@ -243,12 +243,12 @@ Partial Public Class Form_MainForm
     ''' with every other button here.
     ''' </summary>
     Private Sub Button_Backup_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Backup.MouseHover
-        Xxstr = SysPath + "\button128-96greenB.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-96greenB.jpg")
         Button_Backup.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
     Private Sub Button_Backup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Backup.MouseLeave
-        Xxstr = SysPath + "\button128-96green.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-96green.jpg")
         Button_Backup.Image = System.Drawing.Bitmap.FromFile(Xxstr)
     End Sub
 
@@ -264,10 +264,11 @@ Partial Public Class Form_MainForm
 
 #Region " Open Close DB stuff"
     ''' <summary>
-    ''' TempStr must already end with a path separator, because the file name is appended to it
-    ''' directly.
+    ''' TempStr is set to the log folder the registry names, with its path separator, because
+    ''' the file name is appended to it directly.
     ''' </summary>
     Private Sub OpenDBX()                              'locates and opens CalvaLin.dat
+        TempStr = AddSlash(ReadCurrentDirectory())
 
         If FileExists(TempStr + "CalvaLin.dat") Then
         End If
@@ -305,6 +306,23 @@ Partial Public Class Form_MainForm
         StrType
         IntType
         DblType
+    End Enum
+
+    ''' <summary>
+    ''' The Length of a ResultMessage: 1 lets Timer1 hide the message after 5 seconds.
+    ''' </summary>
+    Public Enum MessageColor As Integer
+        Progress = 1
+        Ok = 1
+    End Enum
+
+    ''' <summary>
+    ''' The Colour of a ResultMessage: 1 green, 2 red, 5 brown.
+    ''' </summary>
+    Public Enum MessageType As Integer
+        Ok = 1
+        [Error] = 2
+        Progress = 5
     End Enum
 
     ''' <summary>

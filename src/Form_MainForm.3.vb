@@ -227,7 +227,7 @@ LabelTryAgain:
         Catch ex As Exception
             ' Any failure while opening or reading the file lands here, and the path box keeps
             ' whatever it last held.
-            MessageBox.Show("Cannot open Log File (CalvaLin.dat", 0, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("Cannot open Log File (CalvaLin.dat", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -253,7 +253,7 @@ LabelTryAgain:
                 TextBox_Log.Text = "NOT FOUND!!"
             End If
         Catch ex As Exception
-            MessageBox.Show("Cannot open Log File (CalvaLin.dat", 0, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("Cannot open Log File (CalvaLin.dat", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 

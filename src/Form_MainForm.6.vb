@@ -86,10 +86,9 @@ Partial Public Class Form_MainForm
         Label_Source14Date.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
 
         ' Xxstr is not declared in this method, so it is shared with the rest of the class. After
-        ' this method returns it holds the last path assigned here, the red label image. A
-        ' backslash is always appended to SysPath, so a SysPath that already ends in one gives a
-        ' doubled separator.
-        Xxstr = SysPath & "\button24-22blue.jpg"
+        ' this method returns it holds the last path assigned here, the red label image. Path.Combine
+        ' adds the separator only where SysPath lacks one.
+        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         ' Image.FromFile throws if the file is missing or is not a valid image. The exception ends
         ' the method part way, so controls styled earlier keep the new look and everything after
         ' keeps its old one. The colours and borders set above are therefore applied even when an
@@ -118,27 +117,27 @@ Partial Public Class Form_MainForm
         ' Larger command buttons share one image per colour group: yellow for load, save and test;
         ' blue for the server actions; red for licences and exit; purple for the option check
         ' boxes; green for backup.
-        Xxstr = SysPath & "\button128-32yellow.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
         Button_Load.Image = System.Drawing.Image.FromFile(Xxstr)
         Button_Save.Image = System.Drawing.Image.FromFile(Xxstr)
         Button_Test.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-32blue.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
         Button_ResetSpecial.Image = System.Drawing.Image.FromFile(Xxstr)
         Button_ReinstallServer.Image = System.Drawing.Image.FromFile(Xxstr)
         Button_ServerAdmin.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-32red.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32red.jpg")
         Button_Licences.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-64red.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-64red.jpg")
         Button_Exit.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-32purple.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
         ' These check boxes carry an image like the buttons, so they match the command buttons
         ' around them.
         CheckBox_ShutDown.Image = System.Drawing.Image.FromFile(Xxstr)
         CheckBox_lock.Image = System.Drawing.Image.FromFile(Xxstr)
         CheckBox_UnlockLog.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-96green.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-96green.jpg")
         Button_Backup.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button576-32label.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button576-32label.jpg")
         ' The heading is a Label with an image, and its text is drawn over that image.
         Label_Heading.Image = System.Drawing.Image.FromFile(Xxstr)
 
@@ -194,10 +193,10 @@ Partial Public Class Form_MainForm
         Label_Licence.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Label_Users.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Label_DemoMode.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Xxstr = SysPath & "\button128-32label.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32label.jpg")
         Label_Licence.Image = System.Drawing.Image.FromFile(Xxstr)
         Label_Users.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = SysPath & "\button128-32labelred.jpg"
+        Xxstr = System.IO.Path.Combine(SysPath, "button128-32labelred.jpg")
         Label_DemoMode.Image = System.Drawing.Image.FromFile(Xxstr)
 
         ' ON check boxes, one per destination and source.

@@ -363,7 +363,7 @@ Partial Public Class Form_MainForm
             RegKey.Close()
             Return Temp
         Catch
-            RegKey.Close()
+            RegKey?.Close()
             Return ""
         End Try
     End Function

@@ -27,12 +27,13 @@ Public Class InOutBox
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         FailedInOutBoxFlag = False
-        ' Hidden, not closed, so the caller can still read the password and flag.
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog and hides the box without disposing it, so the
+        ' caller can still read the password and flag.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Cancel.Click
         FailedInOutBoxFlag = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 End Class
