@@ -10,9 +10,7 @@ Public Class AdminTests
         NewLog(2)
         Using Form = Started()
             Form.TextBox_Source1.Text = "saved"
-            Run(Form, "OpenDBX")
-            Run(Form, "SaveBoxes")
-            Run(Form, "CloseDBX")
+            Save(Form)
             Form.TextBox_Source1.Text = "not saved"
             Run(Form, "Button_CloseBox_Click", Form.Button_CloseBox, EventArgs.Empty)
             Assert.Equal("saved", Form.TextBox_Source1.Text)

@@ -4,8 +4,7 @@
 Public Class BackupTests
 
     ''' <summary>
-    ''' Saves the paths with their ON boxes ticked, then does what Button_Backup_Click does once the
-    ''' backup is confirmed.
+    ''' Ticks the paths ON and does what Button_Backup_Click does once YES saves the changes.
     ''' </summary>
     Private Sub SaveAndBackup(ByVal Form As Form_MainForm, ByVal Destinations() As String, ByVal Sources() As String)
         Dim Boxes = {Form.TextBox_Destination1, Form.TextBox_Destination2}
@@ -20,8 +19,8 @@ Public Class BackupTests
             CType(Form.Controls("TextBox_Source" & (I + 1)), TextBox).Text = Sources(I)
             CType(Form.Controls("CheckBox_Source" & (I + 1) & "ON"), CheckBox).Checked = True
         Next
+        Save(Form)
         Run(Form, "OpenDBX")
-        Run(Form, "SaveBoxes")
         Run(Form, "ReadBoxes")
         Run(Form, "OutSlashesAll")
         Run(Form, "CloseDBX")

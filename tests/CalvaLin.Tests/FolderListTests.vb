@@ -4,15 +4,6 @@
 ''' </summary>
 Public Class FolderListTests
 
-    ''' <summary>
-    ''' What Button_Save_Click does once YES is answered.
-    ''' </summary>
-    Private Sub Save(ByVal Form As Form_MainForm)
-        Run(Form, "OpenDBX")
-        Run(Form, "SaveBoxes")
-        Run(Form, "CloseDBX")
-    End Sub
-
     <Fact>
     Sub LogInAnotherFolderIsUsedFromTheNextStartAndAMissingOneIsNotFound()
         Dim Other As String = NewLog(2, Environment.MachineName)

@@ -85,6 +85,15 @@ Module Support
     End Function
 
     ''' <summary>
+    ''' What Button_Save_Click does once YES is answered.
+    ''' </summary>
+    Sub Save(ByVal Form As Form_MainForm)
+        Run(Form, "OpenDBX")
+        Run(Form, "SaveBoxes")
+        Run(Form, "CloseDBX")
+    End Sub
+
+    ''' <summary>
     ''' This PC's row of the log, read through the program's own recordset.
     ''' </summary>
     Function Row(ByVal Form As Form_MainForm, ByVal Name As String) As Object
