@@ -137,9 +137,10 @@ Module DatabaseMake
             .Fields.Append(.CreateField("Location15ON", DAO.DataTypeEnum.dbBoolean))
             .Fields.Append(.CreateField("ShutDown", DAO.DataTypeEnum.dbBoolean))
         End With
-        ' Lets text fields hold an empty string instead of requiring Null.
+        ' Lets text fields hold an empty string instead of requiring Null. Only text fields take
+        ' this property; DAO refuses it on the number, date and Yes/No fields.
         For Each Ff In Tb.Fields
-            Ff.AllowZeroLength = True
+            If Ff.Type = DAO.DataTypeEnum.dbText Then Ff.AllowZeroLength = True
         Next Ff
         ' Not unique, so several rows may share the same Name.
         Ix = Tb.CreateIndex()

@@ -34,6 +34,7 @@ Partial Public Class Form_MainForm
             Try
                 file.CopyTo(System.IO.Path.Combine(Target, file.Name))
             Catch ex
+                Throw
             End Try
             Application.DoEvents()
         Next file
@@ -44,6 +45,7 @@ Partial Public Class Form_MainForm
             Try
                 System.IO.Directory.CreateDirectory(MyError)
             Catch exd
+                Throw
             End Try
 
             CopyDirectory(dir.FullName, MyError)
@@ -224,6 +226,8 @@ Partial Public Class Form_MainForm
 
         Label_Big.Text = TheMessage
         Label_Big.Show()
+        ' The image shown before is let go at once, as a new one is loaded below.
+        Label_Big.Image?.Dispose()
 
         If Colour = 1 Then
             Xxstr = System.IO.Path.Combine(SysPath, "button753-40green.jpg")
@@ -269,7 +273,6 @@ Partial Public Class Form_MainForm
 
         Timer1.Stop()
         Timer1.Enabled = False
-        Timer1.Enabled = True
         Label_Big.Hide()
 
     End Sub

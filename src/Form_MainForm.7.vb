@@ -38,11 +38,9 @@ Partial Public Class Form_MainForm
                 ' After Update on an AddNew record, DAO leaves the current record where it was
                 ' before AddNew, so the Seek that follows is needed to get back onto the new row.
                 OpenCloseDB.RS(0).Update()
-                ' now read them in from DB
+                ' The boxes are not reloaded from the blank new record, so the edit below
+                ' writes the paths the user typed; every caller reads the boxes back afterwards.
                 OpenCloseDB.RS(0).Seek("=", PCName.Trim)
-                ' ReadBoxes runs before the edit below, so whatever it loads into the text boxes
-                ' is what gets written back to the new record.
-                ReadBoxes() ' gets Folders
             End If
             ' We need to Update New Path Folder Name
             OpenCloseDB.RS(0).Edit()

@@ -44,9 +44,9 @@ Partial Public Class Form_MainForm
         ' in the destination are overwritten without asking.
         lngFlags = 16 'check overwrite
 
-        ' Any exception ends the run where it occurs, and the empty Catch shows nothing. The
-        ' remaining copies, the log write, the result message and the re-enabling of check boxes
-        ' are then skipped, while CloseDBX after the Try still runs.
+        ' Any exception ends the run where it occurs. The remaining copies and the log write are
+        ' then skipped; the Catch shows the failure and enables the check boxes again, and
+        ' CloseDBX after the Try still runs.
         Try
             ClearDates()
             ' The machine name is the key of this computer's row in the log, so each computer
@@ -63,6 +63,7 @@ Partial Public Class Form_MainForm
             Me.OpenCloseDB.RS(0).Seek("=", PCName.Trim)
             If Me.OpenCloseDB.RS(0).NoMatch Then
                 Message2("Log File Error", "Cannot find Log file, Backup Aborted!!")
+                CloseDBX()
                 Exit Sub
             End If
 
@@ -963,7 +964,8 @@ Partial Public Class Form_MainForm
 
 
         Catch ex As Exception
-
+            ResultMessage("Backup NOT Complete - There Were Errors!! " & ex.Message, MessageColor.Progress, MessageType.Error)
+            BackOnAferFail()
         End Try
         ' Runs after a normal finish and after a caught exception.
         CloseDBX()

@@ -169,7 +169,7 @@ Partial Public Class Form_MainForm
             ' Seek works only on the current index, so NameIndex must be set before searching
             ' by name.
             OpenCloseDB.RS(0).Index = "NameIndex"
-            OpenCloseDB.RS(0).Seek("=", SelectT.Trim)
+            OpenCloseDB.RS(0).Seek("=", Trim(SelectT))
             ' NoMatch is True when no row has this name, and then nothing is deleted and the
             ' program keeps running.
             If OpenCloseDB.RS(0).NoMatch = False Then
@@ -324,7 +324,7 @@ Partial Public Class Form_MainForm
             UpdateAllKeys = 1
             RegKey.Close()
         Catch
-            RegKey.Close()
+            RegKey?.Close()
         End Try
     End Function
 
@@ -337,7 +337,7 @@ Partial Public Class Form_MainForm
             RegKey.Close()
             Return Temp
         Catch
-            RegKey.Close()
+            RegKey?.Close()
         End Try
     End Function
 
@@ -349,7 +349,7 @@ Partial Public Class Form_MainForm
             RegKey.DeleteSubKey("Windows XP", True)
             RegKey.Close()
         Catch
-            RegKey.Close()
+            RegKey?.Close()
             MsgBox("Not Found")
         End Try
     End Sub

@@ -201,8 +201,8 @@ Namespace DAO
         Public ReadOnly Name As String
         Public ReadOnly Type As DataTypeEnum
         Public ReadOnly Size As Integer
-        Public AllowZeroLength As Boolean
         Private ReadOnly Rs As Recordset
+        Private ZeroLength As Boolean
 
         Friend Sub New(ByVal Name As String, ByVal Type As DataTypeEnum, ByVal Size As Integer)
             Me.Name = Name
@@ -214,6 +214,19 @@ Namespace DAO
             Me.Rs = Rs
             Me.Name = Name
         End Sub
+
+        ''' <summary>
+        ''' Only a text field can be set to take an empty string; any other type refuses it.
+        ''' </summary>
+        Public Property AllowZeroLength As Boolean
+            Get
+                Return ZeroLength
+            End Get
+            Set(ByVal Allow As Boolean)
+                If Type <> DataTypeEnum.dbText Then Throw New InvalidOperationException("Invalid operation.")
+                ZeroLength = Allow
+            End Set
+        End Property
 
         ''' <summary>
         ''' Reads the record being added or edited, else the current record; Null is DBNull.Value.

@@ -84,6 +84,8 @@ Public Class AdminTests
         File.WriteAllText(Path.Combine(From, "a", "b", "deep.txt"), "deep")
         Using Form = NewForm()
             Form.CopyDirectory(From, Target)
+            ' A file that cannot be copied, here one already there, is reported, not passed over.
+            Assert.Throws(Of IOException)(Sub() Form.CopyDirectory(From, Target))
         End Using
         Assert.Equal("top", File.ReadAllText(Path.Combine(Target, "top.txt")))
         Assert.Equal("deep", File.ReadAllText(Path.Combine(Target, "a", "b", "deep.txt")))

@@ -96,6 +96,20 @@ Public Class BackupTests
     End Sub
 
     <Fact>
+    Sub ALogThatCannotTakeTheDatesEndsTheRunWithAnErrorAndFreesTheSwitches()
+        Dim Log As String = Path.Combine(NewLog(2), "CalvaLin.dat")
+        Dim One As String = Source("one"), Dest As String = NewFolder()
+        Using Form = Started()
+            File.WriteAllText(Log, File.ReadAllText(Log).Replace("""Location1Date"" type=""xs:dateTime""", """Location1Date"" type=""xs:int"""))
+            Form.CheckBox_Source1ON.Enabled = False
+            SaveAndBackup(Form, {Dest}, {One})
+            Assert.True(File.Exists(Path.Combine(Dest, "one", "file.txt")))
+            Assert.StartsWith("Backup NOT Complete - There Were Errors!!", Form.Label_Big.Text)
+            Assert.True(Form.CheckBox_Source1ON.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Sub BackupWithNoDestinationOnTakesNoAction()
         NewLog(2)
         Using Form = Started()

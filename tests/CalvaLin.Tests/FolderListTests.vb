@@ -74,6 +74,19 @@ Public Class FolderListTests
     End Sub
 
     <Fact>
+    Sub PathsTypedWhileThisPCHasNoRowAreSavedInItsNewRow()
+        NewLog(2)
+        Using Form = Started()
+            NewLog(2)
+            Form.TextBox_Destination1.Text = "D:\Backup"
+            Form.TextBox_Source1.Text = "S:\Work"
+            Save(Form)
+            Assert.Equal("D:\Backup", Row(Form, "Destination1"))
+            Assert.Equal("S:\Work", Row(Form, "Location1"))
+        End Using
+    End Sub
+
+    <Fact>
     Sub SavingAChangedPathClearsOnlyItsDate()
         NewLog(2)
         Using Form = Started()

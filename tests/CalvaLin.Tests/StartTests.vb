@@ -56,6 +56,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub SettingsWrittenOrReadBeforeTheirKeyExistsFailQuietly()
+        Using Form = NewForm()
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\Windows XP", False)
+            Assert.Null(Run(Form, "UpdateAllKeys", "S:\Log\"))
+            Assert.Null(Run(Form, "ReadCurrentDirectory"))
+        End Using
+    End Sub
+
+    <Fact>
     Sub MorePCsThanLicenceLocksTheButtonsButServerAdmin()
         NewLog(1, "OTHER-PC", Environment.MachineName)
         Using Form = Started()
