@@ -14,7 +14,7 @@
 
 #define FO_COPY 2
 
-/* Laid out as Form_MainForm.11.vb marshals SHFILEOPSTRUCT: ANSI strings, Boolean as a 4-byte BOOL. */
+/* Laid out as Form_MainForm.ButtonImages.vb marshals SHFILEOPSTRUCT: ANSI strings, Boolean as a 4-byte BOOL. */
 typedef struct {
     int hwnd;
     int wFunc;
