@@ -23,26 +23,25 @@ Partial Public Class Form_MainForm
         Dim strOldString As String
         Dim lngMode, lngFlags, lngResult As Integer
         Dim SHFileOp As SHFILEOPSTRUCT
-        Dim strOptions As String = " /e/i/y/d/h/r/v"
         ' Colours used below: Khaki for work in progress, LightGreen for a finished source or
         ' destination, LightPink for a failed source, and Salmon for a destination with errors and
         ' for items switched ON but unusable.
-        Dim lngBackColor, lngBackColorOk, lngBackColorError, lngBackColorProgress As Color
-        Dim lngBackColorDestinationOK As Color = Color.Khaki
+        Dim lngBackColorError, lngBackColorSourceError, lngBackColorDestinationOK, lngBackColorProgress As Color
+        Dim lngBackColorDestinationProgress As Color = Color.Khaki
         Dim lngBackColorSourceOK As Color = Color.LightGreen
-        lngBackColorOk = Color.LightPink
+        lngBackColorSourceError = Color.LightPink
         lngBackColorProgress = Color.Khaki
-        lngBackColorError = Color.LightGreen
+        lngBackColorDestinationOK = Color.LightGreen
         Dim strNewDrive1, strNewDrive2 As String
         Dim blnErrors1, blnErrors2, blnDisplayErrorMessage As Boolean
 
-        lngBackColor = Color.Salmon
-        ' 2 is FO_COPY for SHFileOperation, so folders are copied and the source is left in place.
-        lngMode = 2
+        lngBackColorError = Color.Salmon
+        ' Folders are copied, and the source is left in place.
+        lngMode = FO_COPY
 
-        ' 16 is FOF_NOCONFIRMATION. The shell answers Yes to All for any prompt, so files already
-        ' in the destination are overwritten without asking.
-        lngFlags = 16 'check overwrite
+        ' The shell answers Yes to All for any prompt, so files already in the destination are
+        ' overwritten without asking.
+        lngFlags = FOF_NOCONFIRMATION 'check overwrite
 
         ' Any exception ends the run where it occurs. The remaining copies and the log write are
         ' then skipped; the Catch shows the failure and enables the check boxes again, and
@@ -81,8 +80,8 @@ Partial Public Class Form_MainForm
 
                 ' Shown before any source of this destination is copied.
                 Label_Destination1Date.Text = "BACKING UP"
-                Label_Destination1Date.BackColor = lngBackColorDestinationOK
-                TextBox_Destination1.BackColor = lngBackColorDestinationOK
+                Label_Destination1Date.BackColor = lngBackColorDestinationProgress
+                TextBox_Destination1.BackColor = lngBackColorDestinationProgress
                 If CheckBox_Source1ON.Checked And CheckBox_Source1.Checked Then
                     ' Paths are read from the text boxes for each copy and passed through
                     ' RemoveSlash before the terminators are added.
@@ -110,8 +109,8 @@ Partial Public Class Form_MainForm
                         Label_Source1Date.BackColor = lngBackColorSourceOK
                         Label_Source1Date.Text = "OK"
                     Else
-                        TextBox_Source1.BackColor = lngBackColorOk
-                        Label_Source1Date.BackColor = lngBackColorOk
+                        TextBox_Source1.BackColor = lngBackColorSourceError
+                        Label_Source1Date.BackColor = lngBackColorSourceError
                         ' One failed source marks the whole destination as ERROR, but the
                         ' remaining sources are still copied to it.
                         blnErrors1 = True
@@ -137,8 +136,8 @@ Partial Public Class Form_MainForm
                         Label_Source2Date.BackColor = lngBackColorSourceOK
                         Label_Source2Date.Text = "OK"
                     Else
-                        TextBox_Source2.BackColor = lngBackColorOk
-                        Label_Source2Date.BackColor = lngBackColorOk
+                        TextBox_Source2.BackColor = lngBackColorSourceError
+                        Label_Source2Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source2Date.Text = "Backup ERROR"
                     End If
@@ -159,8 +158,8 @@ Partial Public Class Form_MainForm
                         Label_Source3Date.BackColor = lngBackColorSourceOK
                         Label_Source3Date.Text = "OK"
                     Else
-                        TextBox_Source3.BackColor = lngBackColorOk
-                        Label_Source3Date.BackColor = lngBackColorOk
+                        TextBox_Source3.BackColor = lngBackColorSourceError
+                        Label_Source3Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source3Date.Text = "Backup ERROR"
                     End If
@@ -181,8 +180,8 @@ Partial Public Class Form_MainForm
                         Label_Source4Date.BackColor = lngBackColorSourceOK
                         Label_Source4Date.Text = "OK"
                     Else
-                        TextBox_Source4.BackColor = lngBackColorOk
-                        Label_Source4Date.BackColor = lngBackColorOk
+                        TextBox_Source4.BackColor = lngBackColorSourceError
+                        Label_Source4Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source4Date.Text = "Backup ERROR"
                     End If
@@ -203,8 +202,8 @@ Partial Public Class Form_MainForm
                         Label_Source5Date.BackColor = lngBackColorSourceOK
                         Label_Source5Date.Text = "OK"
                     Else
-                        TextBox_Source5.BackColor = lngBackColorOk
-                        Label_Source5Date.BackColor = lngBackColorOk
+                        TextBox_Source5.BackColor = lngBackColorSourceError
+                        Label_Source5Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source5Date.Text = "Backup ERROR"
                     End If
@@ -225,8 +224,8 @@ Partial Public Class Form_MainForm
                         Label_Source6Date.BackColor = lngBackColorSourceOK
                         Label_Source6Date.Text = "OK"
                     Else
-                        TextBox_Source6.BackColor = lngBackColorOk
-                        Label_Source6Date.BackColor = lngBackColorOk
+                        TextBox_Source6.BackColor = lngBackColorSourceError
+                        Label_Source6Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source6Date.Text = "Backup ERROR"
                     End If
@@ -247,8 +246,8 @@ Partial Public Class Form_MainForm
                         Label_Source7Date.BackColor = lngBackColorSourceOK
                         Label_Source7Date.Text = "OK"
                     Else
-                        TextBox_Source7.BackColor = lngBackColorOk
-                        Label_Source7Date.BackColor = lngBackColorOk
+                        TextBox_Source7.BackColor = lngBackColorSourceError
+                        Label_Source7Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source7Date.Text = "Backup ERROR"
                     End If
@@ -269,8 +268,8 @@ Partial Public Class Form_MainForm
                         Label_Source8Date.BackColor = lngBackColorSourceOK
                         Label_Source8Date.Text = "OK"
                     Else
-                        TextBox_Source8.BackColor = lngBackColorOk
-                        Label_Source8Date.BackColor = lngBackColorOk
+                        TextBox_Source8.BackColor = lngBackColorSourceError
+                        Label_Source8Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source8Date.Text = "Backup ERROR"
                     End If
@@ -291,8 +290,8 @@ Partial Public Class Form_MainForm
                         Label_Source9Date.BackColor = lngBackColorSourceOK
                         Label_Source9Date.Text = "OK"
                     Else
-                        TextBox_Source9.BackColor = lngBackColorOk
-                        Label_Source9Date.BackColor = lngBackColorOk
+                        TextBox_Source9.BackColor = lngBackColorSourceError
+                        Label_Source9Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source9Date.Text = "Backup ERROR"
                     End If
@@ -313,8 +312,8 @@ Partial Public Class Form_MainForm
                         Label_Source10Date.BackColor = lngBackColorSourceOK
                         Label_Source10Date.Text = "OK"
                     Else
-                        TextBox_Source10.BackColor = lngBackColorOk
-                        Label_Source10Date.BackColor = lngBackColorOk
+                        TextBox_Source10.BackColor = lngBackColorSourceError
+                        Label_Source10Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source10Date.Text = "Backup ERROR"
                     End If
@@ -335,8 +334,8 @@ Partial Public Class Form_MainForm
                         Label_Source11Date.BackColor = lngBackColorSourceOK
                         Label_Source11Date.Text = "OK"
                     Else
-                        TextBox_Source11.BackColor = lngBackColorOk
-                        Label_Source11Date.BackColor = lngBackColorOk
+                        TextBox_Source11.BackColor = lngBackColorSourceError
+                        Label_Source11Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source11Date.Text = "Backup ERROR"
                     End If
@@ -357,8 +356,8 @@ Partial Public Class Form_MainForm
                         Label_Source12Date.BackColor = lngBackColorSourceOK
                         Label_Source12Date.Text = "OK"
                     Else
-                        TextBox_Source12.BackColor = lngBackColorOk
-                        Label_Source12Date.BackColor = lngBackColorOk
+                        TextBox_Source12.BackColor = lngBackColorSourceError
+                        Label_Source12Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source12Date.Text = "Backup ERROR"
                     End If
@@ -379,8 +378,8 @@ Partial Public Class Form_MainForm
                         Label_Source13Date.BackColor = lngBackColorSourceOK
                         Label_Source13Date.Text = "OK"
                     Else
-                        TextBox_Source13.BackColor = lngBackColorOk
-                        Label_Source13Date.BackColor = lngBackColorOk
+                        TextBox_Source13.BackColor = lngBackColorSourceError
+                        Label_Source13Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source13Date.Text = "Backup ERROR"
                     End If
@@ -401,8 +400,8 @@ Partial Public Class Form_MainForm
                         Label_Source14Date.BackColor = lngBackColorSourceOK
                         Label_Source14Date.Text = "OK"
                     Else
-                        TextBox_Source14.BackColor = lngBackColorOk
-                        Label_Source14Date.BackColor = lngBackColorOk
+                        TextBox_Source14.BackColor = lngBackColorSourceError
+                        Label_Source14Date.BackColor = lngBackColorSourceError
                         blnErrors1 = True
                         Label_Source14Date.Text = "Backup ERROR"
                     End If
@@ -411,13 +410,13 @@ Partial Public Class Form_MainForm
                 ' copies still shows "OK" and gets its date logged.
                 If blnErrors1 = False Then
 
-                    Label_Destination1Date.BackColor = lngBackColorError
-                    TextBox_Destination1.BackColor = lngBackColorError
+                    Label_Destination1Date.BackColor = lngBackColorDestinationOK
+                    TextBox_Destination1.BackColor = lngBackColorDestinationOK
                     Label_Destination1Date.Text = "OK"
                 Else
 
-                    Label_Destination1Date.BackColor = lngBackColor
-                    TextBox_Destination1.BackColor = lngBackColor
+                    Label_Destination1Date.BackColor = lngBackColorError
+                    TextBox_Destination1.BackColor = lngBackColorError
                     Label_Destination1Date.Text = "ERROR"
 
                 End If
@@ -430,11 +429,11 @@ Partial Public Class Form_MainForm
             If CheckBox_Destination2ON.Checked And CheckBox_Destination2.Checked Then
 
                 Label_Destination2Date.Text = "BACKING UP"
-                Label_Destination2Date.BackColor = lngBackColorDestinationOK
+                Label_Destination2Date.BackColor = lngBackColorDestinationProgress
                 ' Repainted at once so the destination shows as busy before the first long copy
                 ' call.
                 Label_Destination2Date.Refresh()
-                TextBox_Destination2.BackColor = lngBackColorDestinationOK
+                TextBox_Destination2.BackColor = lngBackColorDestinationProgress
                 TextBox_Destination2.Refresh()
                 ' Same steps as the destination 1 pass, but against TextBox_Destination2 and
                 ' blnErrors2.
@@ -457,8 +456,8 @@ Partial Public Class Form_MainForm
                         Label_Source1Date.BackColor = lngBackColorSourceOK
                         Label_Source1Date.Text = "OK"
                     Else
-                        TextBox_Source1.BackColor = lngBackColorOk
-                        Label_Source1Date.BackColor = lngBackColorOk
+                        TextBox_Source1.BackColor = lngBackColorSourceError
+                        Label_Source1Date.BackColor = lngBackColorSourceError
                         ' Failures in this pass set only blnErrors2, so the status and date of
                         ' destination 1 are unaffected.
                         blnErrors2 = True
@@ -481,8 +480,8 @@ Partial Public Class Form_MainForm
                         Label_Source2Date.BackColor = lngBackColorSourceOK
                         Label_Source2Date.Text = "OK"
                     Else
-                        TextBox_Source2.BackColor = lngBackColorOk
-                        Label_Source2Date.BackColor = lngBackColorOk
+                        TextBox_Source2.BackColor = lngBackColorSourceError
+                        Label_Source2Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source2Date.Text = "Backup ERROR"
                     End If
@@ -503,8 +502,8 @@ Partial Public Class Form_MainForm
                         Label_Source3Date.BackColor = lngBackColorSourceOK
                         Label_Source3Date.Text = "OK"
                     Else
-                        TextBox_Source3.BackColor = lngBackColorOk
-                        Label_Source3Date.BackColor = lngBackColorOk
+                        TextBox_Source3.BackColor = lngBackColorSourceError
+                        Label_Source3Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source3Date.Text = "Backup ERROR"
                     End If
@@ -525,8 +524,8 @@ Partial Public Class Form_MainForm
                         Label_Source4Date.BackColor = lngBackColorSourceOK
                         Label_Source4Date.Text = "OK"
                     Else
-                        TextBox_Source4.BackColor = lngBackColorOk
-                        Label_Source4Date.BackColor = lngBackColorOk
+                        TextBox_Source4.BackColor = lngBackColorSourceError
+                        Label_Source4Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source4Date.Text = "Backup ERROR"
                     End If
@@ -547,8 +546,8 @@ Partial Public Class Form_MainForm
                         Label_Source5Date.BackColor = lngBackColorSourceOK
                         Label_Source5Date.Text = "OK"
                     Else
-                        TextBox_Source5.BackColor = lngBackColorOk
-                        Label_Source5Date.BackColor = lngBackColorOk
+                        TextBox_Source5.BackColor = lngBackColorSourceError
+                        Label_Source5Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source5Date.Text = "Backup ERROR"
                     End If
@@ -569,8 +568,8 @@ Partial Public Class Form_MainForm
                         Label_Source6Date.BackColor = lngBackColorSourceOK
                         Label_Source6Date.Text = "OK"
                     Else
-                        TextBox_Source6.BackColor = lngBackColorOk
-                        Label_Source6Date.BackColor = lngBackColorOk
+                        TextBox_Source6.BackColor = lngBackColorSourceError
+                        Label_Source6Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source6Date.Text = "Backup ERROR"
                     End If
@@ -591,8 +590,8 @@ Partial Public Class Form_MainForm
                         Label_Source7Date.BackColor = lngBackColorSourceOK
                         Label_Source7Date.Text = "OK"
                     Else
-                        TextBox_Source7.BackColor = lngBackColorOk
-                        Label_Source7Date.BackColor = lngBackColorOk
+                        TextBox_Source7.BackColor = lngBackColorSourceError
+                        Label_Source7Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source7Date.Text = "Backup ERROR"
                     End If
@@ -613,8 +612,8 @@ Partial Public Class Form_MainForm
                         Label_Source8Date.BackColor = lngBackColorSourceOK
                         Label_Source8Date.Text = "OK"
                     Else
-                        TextBox_Source8.BackColor = lngBackColorOk
-                        Label_Source8Date.BackColor = lngBackColorOk
+                        TextBox_Source8.BackColor = lngBackColorSourceError
+                        Label_Source8Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source8Date.Text = "Backup ERROR"
                     End If
@@ -635,8 +634,8 @@ Partial Public Class Form_MainForm
                         Label_Source9Date.BackColor = lngBackColorSourceOK
                         Label_Source9Date.Text = "OK"
                     Else
-                        TextBox_Source9.BackColor = lngBackColorOk
-                        Label_Source9Date.BackColor = lngBackColorOk
+                        TextBox_Source9.BackColor = lngBackColorSourceError
+                        Label_Source9Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source9Date.Text = "Backup ERROR"
                     End If
@@ -657,8 +656,8 @@ Partial Public Class Form_MainForm
                         Label_Source10Date.BackColor = lngBackColorSourceOK
                         Label_Source10Date.Text = "OK"
                     Else
-                        TextBox_Source10.BackColor = lngBackColorOk
-                        Label_Source10Date.BackColor = lngBackColorOk
+                        TextBox_Source10.BackColor = lngBackColorSourceError
+                        Label_Source10Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source10Date.Text = "Backup ERROR"
                     End If
@@ -679,8 +678,8 @@ Partial Public Class Form_MainForm
                         Label_Source11Date.BackColor = lngBackColorSourceOK
                         Label_Source11Date.Text = "OK"
                     Else
-                        TextBox_Source11.BackColor = lngBackColorOk
-                        Label_Source11Date.BackColor = lngBackColorOk
+                        TextBox_Source11.BackColor = lngBackColorSourceError
+                        Label_Source11Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source11Date.Text = "Backup ERROR"
                     End If
@@ -701,8 +700,8 @@ Partial Public Class Form_MainForm
                         Label_Source12Date.BackColor = lngBackColorSourceOK
                         Label_Source12Date.Text = "OK"
                     Else
-                        TextBox_Source12.BackColor = lngBackColorOk
-                        Label_Source12Date.BackColor = lngBackColorOk
+                        TextBox_Source12.BackColor = lngBackColorSourceError
+                        Label_Source12Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source12Date.Text = "Backup ERROR"
                     End If
@@ -723,8 +722,8 @@ Partial Public Class Form_MainForm
                         Label_Source13Date.BackColor = lngBackColorSourceOK
                         Label_Source13Date.Text = "OK"
                     Else
-                        TextBox_Source13.BackColor = lngBackColorOk
-                        Label_Source13Date.BackColor = lngBackColorOk
+                        TextBox_Source13.BackColor = lngBackColorSourceError
+                        Label_Source13Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source13Date.Text = "Backup ERROR"
                     End If
@@ -745,19 +744,19 @@ Partial Public Class Form_MainForm
                         Label_Source14Date.BackColor = lngBackColorSourceOK
                         Label_Source14Date.Text = "OK"
                     Else
-                        TextBox_Source14.BackColor = lngBackColorOk
-                        Label_Source14Date.BackColor = lngBackColorOk
+                        TextBox_Source14.BackColor = lngBackColorSourceError
+                        Label_Source14Date.BackColor = lngBackColorSourceError
                         blnErrors2 = True
                         Label_Source14Date.Text = "Backup ERROR"
                     End If
                 End If
                 If blnErrors2 = False Then
-                    Label_Destination2Date.BackColor = lngBackColorError
-                    TextBox_Destination2.BackColor = lngBackColorError
+                    Label_Destination2Date.BackColor = lngBackColorDestinationOK
+                    TextBox_Destination2.BackColor = lngBackColorDestinationOK
                     Label_Destination2Date.Text = "OK"
                 Else
-                    Label_Destination2Date.BackColor = lngBackColor
-                    TextBox_Destination2.BackColor = lngBackColor
+                    Label_Destination2Date.BackColor = lngBackColorError
+                    TextBox_Destination2.BackColor = lngBackColorError
                     Label_Destination2Date.Text = "ERROR"
                 End If
                 Me.Refresh()
@@ -767,113 +766,113 @@ Partial Public Class Form_MainForm
                 ' An item ticked ON whose own box is clear was skipped by both copy passes. It is
                 ' shown as an error here and only switches the summary to the error message. It
                 ' does not touch blnErrors1 or blnErrors2, so the other dates are still written.
-                Label_Destination1Date.BackColor = lngBackColor
-                TextBox_Destination1.BackColor = lngBackColor
+                Label_Destination1Date.BackColor = lngBackColorError
+                TextBox_Destination1.BackColor = lngBackColorError
                 Label_Destination1Date.Text = "DEST. ERROR"
                 Label_Destination1Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Destination2ON.Checked = True And CheckBox_Destination2.Checked = False Then
-                Label_Destination2Date.BackColor = lngBackColor
-                TextBox_Destination2.BackColor = lngBackColor
+                Label_Destination2Date.BackColor = lngBackColorError
+                TextBox_Destination2.BackColor = lngBackColorError
                 Label_Destination2Date.Text = "DEST. ERROR"
                 Label_Destination2Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source1ON.Checked = True And CheckBox_Source1.Checked = False Then
-                Label_Source1Date.BackColor = lngBackColor
-                TextBox_Source1.BackColor = lngBackColor
+                Label_Source1Date.BackColor = lngBackColorError
+                TextBox_Source1.BackColor = lngBackColorError
                 Label_Source1Date.Text = "SOURCE ERROR"
                 Label_Source1Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source2ON.Checked = True And CheckBox_Source2.Checked = False Then
-                Label_Source2Date.BackColor = lngBackColor
-                TextBox_Source2.BackColor = lngBackColor
+                Label_Source2Date.BackColor = lngBackColorError
+                TextBox_Source2.BackColor = lngBackColorError
                 Label_Source2Date.Text = "SOURCE ERROR"
                 Label_Source2Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source3ON.Checked = True And CheckBox_Source3.Checked = False Then
-                Label_Source3Date.BackColor = lngBackColor
-                TextBox_Source3.BackColor = lngBackColor
+                Label_Source3Date.BackColor = lngBackColorError
+                TextBox_Source3.BackColor = lngBackColorError
                 Label_Source3Date.Text = "SOURCE ERROR"
                 Label_Source3Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source4ON.Checked = True And CheckBox_Source4.Checked = False Then
-                Label_Source4Date.BackColor = lngBackColor
-                TextBox_Source4.BackColor = lngBackColor
+                Label_Source4Date.BackColor = lngBackColorError
+                TextBox_Source4.BackColor = lngBackColorError
                 Label_Source4Date.Text = "SOURCE ERROR"
                 Label_Source4Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source5ON.Checked = True And CheckBox_Source5.Checked = False Then
-                Label_Source5Date.BackColor = lngBackColor
-                TextBox_Source5.BackColor = lngBackColor
+                Label_Source5Date.BackColor = lngBackColorError
+                TextBox_Source5.BackColor = lngBackColorError
                 Label_Source5Date.Text = "SOURCE ERROR"
                 Label_Source5Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source6ON.Checked = True And CheckBox_Source6.Checked = False Then
-                Label_Source6Date.BackColor = lngBackColor
-                TextBox_Source6.BackColor = lngBackColor
+                Label_Source6Date.BackColor = lngBackColorError
+                TextBox_Source6.BackColor = lngBackColorError
                 Label_Source6Date.Text = "SOURCE ERROR"
                 Label_Source6Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source7ON.Checked = True And CheckBox_Source7.Checked = False Then
-                Label_Source7Date.BackColor = lngBackColor
-                TextBox_Source7.BackColor = lngBackColor
+                Label_Source7Date.BackColor = lngBackColorError
+                TextBox_Source7.BackColor = lngBackColorError
                 Label_Source7Date.Text = "SOURCE ERROR"
                 Label_Source7Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source8ON.Checked = True And CheckBox_Source8.Checked = False Then
-                Label_Source8Date.BackColor = lngBackColor
-                TextBox_Source8.BackColor = lngBackColor
+                Label_Source8Date.BackColor = lngBackColorError
+                TextBox_Source8.BackColor = lngBackColorError
                 Label_Source8Date.Text = "SOURCE ERROR"
                 Label_Source8Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source9ON.Checked = True And CheckBox_Source9.Checked = False Then
-                Label_Source9Date.BackColor = lngBackColor
-                TextBox_Source9.BackColor = lngBackColor
+                Label_Source9Date.BackColor = lngBackColorError
+                TextBox_Source9.BackColor = lngBackColorError
                 Label_Source9Date.Text = "SOURCE ERROR"
                 Label_Source9Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source10ON.Checked = True And CheckBox_Source10.Checked = False Then
-                Label_Source10Date.BackColor = lngBackColor
-                TextBox_Source10.BackColor = lngBackColor
+                Label_Source10Date.BackColor = lngBackColorError
+                TextBox_Source10.BackColor = lngBackColorError
                 Label_Source10Date.Text = "SOURCE ERROR"
                 Label_Source10Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source11ON.Checked = True And CheckBox_Source11.Checked = False Then
-                Label_Source11Date.BackColor = lngBackColor
-                TextBox_Source11.BackColor = lngBackColor
+                Label_Source11Date.BackColor = lngBackColorError
+                TextBox_Source11.BackColor = lngBackColorError
                 Label_Source11Date.Text = "SOURCE ERROR"
                 Label_Source11Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source12ON.Checked = True And CheckBox_Source12.Checked = False Then
-                Label_Source12Date.BackColor = lngBackColor
-                TextBox_Source12.BackColor = lngBackColor
+                Label_Source12Date.BackColor = lngBackColorError
+                TextBox_Source12.BackColor = lngBackColorError
                 Label_Source12Date.Text = "SOURCE ERROR"
                 Label_Source12Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source13ON.Checked = True And CheckBox_Source13.Checked = False Then
-                Label_Source13Date.BackColor = lngBackColor
-                TextBox_Source13.BackColor = lngBackColor
+                Label_Source13Date.BackColor = lngBackColorError
+                TextBox_Source13.BackColor = lngBackColorError
                 Label_Source13Date.Text = "SOURCE ERROR"
                 Label_Source13Date.Refresh()
                 blnDisplayErrorMessage = True
             End If
             If CheckBox_Source14ON.Checked = True And CheckBox_Source14.Checked = False Then
-                Label_Source14Date.BackColor = lngBackColor
-                TextBox_Source14.BackColor = lngBackColor
+                Label_Source14Date.BackColor = lngBackColorError
+                TextBox_Source14.BackColor = lngBackColorError
                 Label_Source14Date.Text = "SOURCE ERROR"
                 Label_Source14Date.Refresh()
                 blnDisplayErrorMessage = True
