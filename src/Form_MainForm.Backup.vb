@@ -67,7 +67,7 @@ Partial Public Class Form_MainForm
             End If
 
             ' Shown before the first copy. The summary at the end replaces this text.
-            ResultMessage("Backing Up Folders - Please Wait", MessageColor.Progress, MessageType.Progress)
+            ResultMessage("Backing Up Folders - Please Wait", MessageLength.Progress, MessageType.Progress)
             ClearSource()
 
             blnErrors1 = False
@@ -928,9 +928,9 @@ Partial Public Class Form_MainForm
             ' The success message needs no failed copy on either destination and no ON item left
             ' unusable.
             If blnErrors1 = False And blnErrors2 = False And blnDisplayErrorMessage = False Then
-                ResultMessage("Backup Now Complete - No Errors Were Detected", MessageColor.Ok, MessageType.Ok)
+                ResultMessage("Backup Now Complete - No Errors Were Detected", MessageLength.Ok, MessageType.Ok)
             Else
-                ResultMessage("Backup NOT Complete - There Were Errors!!", MessageColor.Progress, MessageType.Error)
+                ResultMessage("Backup NOT Complete - There Were Errors!!", MessageLength.Progress, MessageType.Error)
             End If
 
             'change buttons
@@ -963,7 +963,7 @@ Partial Public Class Form_MainForm
 
 
         Catch ex As Exception
-            ResultMessage("Backup NOT Complete - There Were Errors!! " & ex.Message, MessageColor.Progress, MessageType.Error)
+            ResultMessage("Backup NOT Complete - There Were Errors!! " & ex.Message, MessageLength.Progress, MessageType.Error)
             BackOnAferFail()
         End Try
         ' Runs after a normal finish and after a caught exception.

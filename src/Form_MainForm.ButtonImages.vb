@@ -311,7 +311,7 @@ Partial Public Class Form_MainForm
     ''' <summary>
     ''' The Length of a ResultMessage: 1 lets Timer1 hide the message after 5 seconds.
     ''' </summary>
-    Public Enum MessageColor As Integer
+    Public Enum MessageLength As Integer
         Progress = 1
         Ok = 1
     End Enum
