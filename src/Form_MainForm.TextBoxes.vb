@@ -284,37 +284,25 @@ Partial Public Class Form_MainForm
 
     Private Sub Reset5Folders()
 
-        Dim MailName As String
-        Dim MainName As String
-        Dim TempnameM As String
-        Dim TempnameMT As String
-        Dim MachineName As String
+        Dim IdentityFolder As String
+        Dim ProfileFolder As String
 
-        MailName = OutlookKey()
+        IdentityFolder = OutlookKey()
 
-        TempnameM = MailName
-
-        TempnameMT = TempnameM.Trim
-
-        If TempnameMT.Length > 2 Then
-            TempnameM = TempnameM & "\Microsoft\Outlook Express"
+        If IdentityFolder.Trim.Length > 2 Then
+            IdentityFolder = IdentityFolder & "\Microsoft\Outlook Express"
         End If
 
-        MainName = Environ("userprofile")
-        MachineName = MainName & "\My Documents"
-        TextBox_Source10.Text = MachineName
+        ProfileFolder = Environ("userprofile")
+        TextBox_Source10.Text = ProfileFolder & "\My Documents"
 
-        MachineName = MainName & "\Favorites"
-        TextBox_Source11.Text = MachineName
+        TextBox_Source11.Text = ProfileFolder & "\Favorites"
 
-        MachineName = MainName & "\Local Settings\Application Data\Microsoft\Outlook"
-        TextBox_Source12.Text = MachineName
+        TextBox_Source12.Text = ProfileFolder & "\Local Settings\Application Data\Microsoft\Outlook"
 
-        MachineName = MainName & "\Local Settings\Application Data\Identities\" & TempnameM
-        TextBox_Source13.Text = MachineName
+        TextBox_Source13.Text = ProfileFolder & "\Local Settings\Application Data\Identities\" & IdentityFolder
 
-        MachineName = MainName & "\Application Data\Microsoft\Address Book"
-        TextBox_Source14.Text = MachineName
+        TextBox_Source14.Text = ProfileFolder & "\Application Data\Microsoft\Address Book"
 
         ResultMessage("Factory Defaults Loaded Into My Docs, Favourites Etc", 1, 1)
         DataChangeFlag = True
