@@ -21,9 +21,7 @@ Partial Public Class Form_MainForm
         Dim SourcePath As New DirectoryInfo(Source)
         Dim file As FileInfo
         Dim dir As DirectoryInfo
-        Dim ex As Exception
-        Dim exd As Exception
-        Dim MyError As String
+        Dim SubTarget As String
 
         For Each file In SourcePath.GetFiles
 
@@ -31,24 +29,16 @@ Partial Public Class Form_MainForm
                 System.IO.Directory.CreateDirectory(Target)
             End If
 
-            Try
-                file.CopyTo(System.IO.Path.Combine(Target, file.Name))
-            Catch ex
-                Throw
-            End Try
+            file.CopyTo(System.IO.Path.Combine(Target, file.Name))
             Application.DoEvents()
         Next file
 
         For Each dir In SourcePath.GetDirectories
-            MyError = System.IO.Path.Combine(Target, dir.Name)
+            SubTarget = System.IO.Path.Combine(Target, dir.Name)
 
-            Try
-                System.IO.Directory.CreateDirectory(MyError)
-            Catch exd
-                Throw
-            End Try
+            System.IO.Directory.CreateDirectory(SubTarget)
 
-            CopyDirectory(dir.FullName, MyError)
+            CopyDirectory(dir.FullName, SubTarget)
         Next dir
     End Sub
     Private Sub TextBox_Log_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_Log.TextChanged
