@@ -522,8 +522,6 @@ Partial Public Class Form_MainForm
 
     Private Sub LockTextBoxes()
 
-        Dim Temp As String
-
         CheckBox_UnlockLog.Enabled = False
 
         Label_LogT.Text = TextBox_Log.Text
@@ -598,10 +596,6 @@ Partial Public Class Form_MainForm
 
     End Function
     Private Sub UnLockTextBoxes()
-
-        Dim Mystr As String
-        Dim Mystr1 As String
-        Dim Mypoint As Integer
 
         CheckBox_UnlockLog.Enabled = True
 
