@@ -12,8 +12,7 @@ Partial Public Class Form_MainForm
     ''' missing.
     ''' </summary>
     Private Sub Button_Licences_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Licences.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32red.jpg")
-        Button_Licences.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Licences.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32red.jpg"))
     End Sub
 
     ''' <summary>
@@ -21,13 +20,11 @@ Partial Public Class Form_MainForm
     ''' the pointer is over the control, and the plain file is put back on leave.
     ''' </summary>
     Private Sub CheckBox_ShutDown_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_ShutDown.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
-        CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg"))
     End Sub
 
     Private Sub CheckBox_ShutDown_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_ShutDown.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
-        CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_ShutDown.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purple.jpg"))
     End Sub
 
     ''' <summary>
@@ -35,33 +32,27 @@ Partial Public Class Form_MainForm
     ''' not change shape between states.
     ''' </summary>
     Private Sub Button_Exit_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Exit.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-64redB.jpg")
-        Button_Exit.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Exit.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-64redB.jpg"))
     End Sub
 
     Private Sub Button_Exit_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Exit.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-64red.jpg")
-        Button_Exit.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Exit.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-64red.jpg"))
     End Sub
 
     Private Sub CheckBox_Lock_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_lock.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
-        CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg"))
     End Sub
 
     Private Sub CheckBox_Lock_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_lock.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
-        CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_lock.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purple.jpg"))
     End Sub
 
     Private Sub CheckBox_UnlockLog_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_UnlockLog.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg")
-        CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purpleB.jpg"))
     End Sub
 
     Private Sub CheckBox_UnlockLog_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_UnlockLog.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
-        CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        CheckBox_UnlockLog.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-32purple.jpg"))
     End Sub
 
     ''' <summary>
@@ -69,173 +60,139 @@ Partial Public Class Form_MainForm
     ''' those two files changes every one of these buttons at once.
     ''' </summary>
     Private Sub Button_Log_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Log.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Log.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Log.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_Log_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Log.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Log.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Log.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_Destination1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination1.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Destination1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Destination1.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_Destination1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination1.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Destination1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Destination1.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_Destination2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination2.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Destination2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Destination2.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_Destination2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Destination2.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Destination2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Destination2.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_Source1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source1.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source1.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_Source1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source1.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source1.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source1.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source2.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source2.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source2.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source2.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source2.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source3.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source3.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source3.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source3.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source3.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source3.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source4.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source4.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source4.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source4.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source4.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source4.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source5_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source5.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source5.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source5.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source5.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source5.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source5.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source6_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source6.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source6.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source6.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source6_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source6.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source6.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source6.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source7_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source7.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source7.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source7.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source7_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source7.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source7.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source7.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source8_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source8.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source8.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source8.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source8.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source8.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source8.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source9_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source9.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source9.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source9.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source9.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source9.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source9.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source10_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source10.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source10.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source10.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source10.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source10.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source10.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source11_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source11.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source11.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source11.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source11.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source11.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source11.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source12_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source12.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source12.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source12.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source12.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source12.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source12.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source13_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source13.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source13.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source13.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source13.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source13.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source13.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     Private Sub Button_source14_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source14.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blueB.jpg")
-        Button_Source14.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source14.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blueB.jpg"))
     End Sub
 
     Private Sub Button_source14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Source14.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
-        Button_Source14.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Source14.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button24-22blue.jpg"))
     End Sub
 
     ''' <summary>
@@ -243,13 +200,11 @@ Partial Public Class Form_MainForm
     ''' with every other button here.
     ''' </summary>
     Private Sub Button_Backup_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Backup.MouseHover
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-96greenB.jpg")
-        Button_Backup.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Backup.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-96greenB.jpg"))
     End Sub
 
     Private Sub Button_Backup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Backup.MouseLeave
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-96green.jpg")
-        Button_Backup.Image = System.Drawing.Bitmap.FromFile(Xxstr)
+        Button_Backup.Image = System.Drawing.Bitmap.FromFile(System.IO.Path.Combine(SysPath, "button128-96green.jpg"))
     End Sub
 
     ''' <summary>

@@ -220,28 +220,23 @@ Partial Public Class Form_MainForm
         Label_Big.Image?.Dispose()
 
         If Colour = 1 Then
-            Xxstr = System.IO.Path.Combine(SysPath, "button753-40green.jpg")
-            Label_Big.Image = Image.FromFile(Xxstr)
+            Label_Big.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button753-40green.jpg"))
         End If
 
         If Colour = 2 Then
-            Xxstr = System.IO.Path.Combine(SysPath, "button753-40red.jpg")
-            Label_Big.Image = Image.FromFile(Xxstr)
+            Label_Big.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button753-40red.jpg"))
         End If
 
         If Colour = 3 Then
-            Xxstr = System.IO.Path.Combine(SysPath, "button753-40blue.jpg")
-            Label_Big.Image = Image.FromFile(Xxstr)
+            Label_Big.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button753-40blue.jpg"))
         End If
 
         If Colour = 4 Then
-            Xxstr = System.IO.Path.Combine(SysPath, "button753-40yellow.jpg")
-            Label_Big.Image = Image.FromFile(Xxstr)
+            Label_Big.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button753-40yellow.jpg"))
         End If
 
         If Colour = 5 Then
-            Xxstr = System.IO.Path.Combine(SysPath, "button753-40brown.jpg")
-            Label_Big.Image = Image.FromFile(Xxstr)
+            Label_Big.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button753-40brown.jpg"))
         End If
 
 
@@ -649,91 +644,78 @@ Partial Public Class Form_MainForm
 
     Private Sub Button_Load_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Load.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
-        Button_Load.Image = Image.FromFile(Xxstr)
+        Button_Load.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg"))
 
     End Sub
 
     Private Sub Button_Load_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Load.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
-        Button_Load.Image = Image.FromFile(Xxstr)
+        Button_Load.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellow.jpg"))
 
     End Sub
 
     Private Sub Button_Save_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
-        Button_Save.Image = Image.FromFile(Xxstr)
+        Button_Save.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg"))
 
     End Sub
 
     Private Sub Button_Save_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
-        Button_Save.Image = Image.FromFile(Xxstr)
+        Button_Save.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellow.jpg"))
 
     End Sub
 
     Private Sub Button_Test_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Test.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg")
-        Button_Test.Image = Image.FromFile(Xxstr)
+        Button_Test.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellowB.jpg"))
 
     End Sub
 
     Private Sub Button_Test_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Test.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
-        Button_Test.Image = Image.FromFile(Xxstr)
+        Button_Test.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32yellow.jpg"))
 
     End Sub
     Private Sub Button_ResetSpecial_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetSpecial.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
-        Button_ResetSpecial.Image = Image.FromFile(Xxstr)
+        Button_ResetSpecial.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blueB.jpg"))
 
     End Sub
 
     Private Sub Button_ResetSpecial_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetSpecial.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
-        Button_ResetSpecial.Image = Image.FromFile(Xxstr)
+        Button_ResetSpecial.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blue.jpg"))
 
     End Sub
 
     Private Sub Button_ReinstallServer_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ReinstallServer.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
-        Button_ReinstallServer.Image = Image.FromFile(Xxstr)
+        Button_ReinstallServer.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blueB.jpg"))
 
     End Sub
 
     Private Sub Button_ReinstallServer_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ReinstallServer.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
-        Button_ReinstallServer.Image = Image.FromFile(Xxstr)
+        Button_ReinstallServer.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blue.jpg"))
 
     End Sub
 
     Private Sub Button_ServerAdmin_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ServerAdmin.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blueB.jpg")
-        Button_ServerAdmin.Image = Image.FromFile(Xxstr)
+        Button_ServerAdmin.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blueB.jpg"))
 
     End Sub
 
     Private Sub Button_ServerAdmin_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ServerAdmin.MouseLeave
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
-        Button_ServerAdmin.Image = Image.FromFile(Xxstr)
+        Button_ServerAdmin.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32blue.jpg"))
 
     End Sub
 
     Private Sub Button_Licences_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Licences.MouseHover
 
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32redB.jpg")
-        Button_Licences.Image = Image.FromFile(Xxstr)
+        Button_Licences.Image = Image.FromFile(System.IO.Path.Combine(SysPath, "button128-32redB.jpg"))
 
     End Sub
 
