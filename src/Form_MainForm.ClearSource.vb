@@ -85,61 +85,61 @@ Partial Public Class Form_MainForm
         Label_Source13Date.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Label_Source14Date.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
 
-        ' Xxstr is not declared in this method, so it is shared with the rest of the class. After
+        ' ImagePath is not declared in this method, so it is shared with the rest of the class. After
         ' this method returns it holds the last path assigned here, the red label image. Path.Combine
         ' adds the separator only where SysPath lacks one.
-        Xxstr = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
+        ImagePath = System.IO.Path.Combine(SysPath, "button24-22blue.jpg")
         ' Image.FromFile throws if the file is missing or is not a valid image. The exception ends
         ' the method part way, so controls styled earlier keep the new look and everything after
         ' keeps its old one. The colours and borders set above are therefore applied even when an
         ' image file is absent.
-        Button_Log.Image = System.Drawing.Image.FromFile(Xxstr)
+        Button_Log.Image = System.Drawing.Image.FromFile(ImagePath)
         ' Each call loads its own Image from the same file, so the seventeen blue buttons hold
         ' seventeen separate bitmaps. Image.FromFile keeps the file locked while the image is
         ' alive, so these jpg files cannot be replaced while the window uses them.
-        Button_Destination1.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Destination2.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source1.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source2.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source3.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source4.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source5.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source6.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source7.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source8.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source9.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source10.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source11.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source12.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source13.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Source14.Image = System.Drawing.Image.FromFile(Xxstr)
+        Button_Destination1.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Destination2.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source1.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source2.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source3.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source4.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source5.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source6.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source7.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source8.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source9.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source10.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source11.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source12.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source13.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Source14.Image = System.Drawing.Image.FromFile(ImagePath)
 
         ' Larger command buttons share one image per colour group: yellow for load, save and test;
         ' blue for the server actions; red for licences and exit; purple for the option check
         ' boxes; green for backup.
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
-        Button_Load.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Save.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_Test.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
-        Button_ResetSpecial.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_ReinstallServer.Image = System.Drawing.Image.FromFile(Xxstr)
-        Button_ServerAdmin.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32red.jpg")
-        Button_Licences.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-64red.jpg")
-        Button_Exit.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32yellow.jpg")
+        Button_Load.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Save.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_Test.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32blue.jpg")
+        Button_ResetSpecial.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_ReinstallServer.Image = System.Drawing.Image.FromFile(ImagePath)
+        Button_ServerAdmin.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32red.jpg")
+        Button_Licences.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-64red.jpg")
+        Button_Exit.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32purple.jpg")
         ' These check boxes carry an image like the buttons, so they match the command buttons
         ' around them.
-        CheckBox_ShutDown.Image = System.Drawing.Image.FromFile(Xxstr)
-        CheckBox_lock.Image = System.Drawing.Image.FromFile(Xxstr)
-        CheckBox_UnlockLog.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-96green.jpg")
-        Button_Backup.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button576-32label.jpg")
+        CheckBox_ShutDown.Image = System.Drawing.Image.FromFile(ImagePath)
+        CheckBox_lock.Image = System.Drawing.Image.FromFile(ImagePath)
+        CheckBox_UnlockLog.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-96green.jpg")
+        Button_Backup.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button576-32label.jpg")
         ' The heading is a Label with an image, and its text is drawn over that image.
-        Label_Heading.Image = System.Drawing.Image.FromFile(Xxstr)
+        Label_Heading.Image = System.Drawing.Image.FromFile(ImagePath)
 
         ' Name labels for the log, destinations and sources follow the same transparent fill with
         ' a 3D border as the date labels.
@@ -193,11 +193,11 @@ Partial Public Class Form_MainForm
         Label_Licence.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Label_Users.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Label_DemoMode.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32label.jpg")
-        Label_Licence.Image = System.Drawing.Image.FromFile(Xxstr)
-        Label_Users.Image = System.Drawing.Image.FromFile(Xxstr)
-        Xxstr = System.IO.Path.Combine(SysPath, "button128-32labelred.jpg")
-        Label_DemoMode.Image = System.Drawing.Image.FromFile(Xxstr)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32label.jpg")
+        Label_Licence.Image = System.Drawing.Image.FromFile(ImagePath)
+        Label_Users.Image = System.Drawing.Image.FromFile(ImagePath)
+        ImagePath = System.IO.Path.Combine(SysPath, "button128-32labelred.jpg")
+        Label_DemoMode.Image = System.Drawing.Image.FromFile(ImagePath)
 
         ' ON check boxes, one per destination and source.
         CheckBox_Destination1ON.BackColor = System.Drawing.Color.Transparent

@@ -92,7 +92,7 @@ Partial Public Class Form_MainForm
     Dim NewInOutBox As New InOutBox
     Dim AdminPassword As String = "CHANGE_ME"
     Dim TempStr As String
-    Dim Xxstr As String
+    Dim ImagePath As String
     Dim Xxint As Integer
     Dim OpenCloseDB As New OpenCloseDB
     Dim PCName As String
