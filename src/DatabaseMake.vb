@@ -181,9 +181,9 @@ Module DatabaseMake
         Call CompactDBNew()
     End Sub
     Public Sub CompactDBNew()
-        Dim A As New JRO.JetEngine
-        Dim test As String
-        Dim test1 As String
+        Dim Engine As New JRO.JetEngine
+        Dim SourceConnection As String
+        Dim TargetConnection As String
 
         XxStr = PathLoc
         If Not XxStr.EndsWith("\") Then
@@ -201,12 +201,12 @@ Module DatabaseMake
         If Dir(ZzStr) <> "" Then
             Kill(ZzStr)
         End If
-        test = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & YyStr
+        SourceConnection = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & YyStr
         ' Engine Type 5 writes the compacted copy in Jet 4.0 format.
-        test1 = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ZzStr & ";Jet OLEDB:Engine Type=5"
-        A.CompactDatabase(test, test1)
+        TargetConnection = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ZzStr & ";Jet OLEDB:Engine Type=5"
+        Engine.CompactDatabase(SourceConnection, TargetConnection)
         ' Reached only if compacting succeeded. On failure ToCompress.dat is left in place.
         Kill(YyStr)
-        A = Nothing
+        Engine = Nothing
     End Sub
 End Module
