@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Jobs 10 to 14: server admin, licences, the status line, hover images and the public calls.
+''' Server admin, licences, the status line, hover images and the public calls.
 ''' </summary>
 Public Class AdminTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9: the backup of each ticked source into each ticked destination.
+''' The backup of each ticked source into each ticked destination.
 ''' </summary>
 Public Class BackupTests
 

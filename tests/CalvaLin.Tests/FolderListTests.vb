@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 4 to 8: finding the log elsewhere, editing, saving, loading, testing and resetting the
+''' Finding the log elsewhere, editing, saving, loading, testing and resetting the
 ''' folder list.
 ''' </summary>
 Public Class FolderListTests

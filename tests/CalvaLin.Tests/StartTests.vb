@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 3: the first start, installing the log on a server, and a start with a log.
+''' The first start, installing the log on a server, and a start with a log.
 ''' </summary>
 Public Class StartTests
 
