@@ -125,12 +125,12 @@ Partial Public Class Form_MainForm
             CloseProgram()
             Exit Sub
         End If
-        Dim Tst As String = GetPaswordBox()
-        If Tst.Trim.Length = 0 Then
+        Dim TypedPassword As String = GetPaswordBox()
+        If TypedPassword.Trim.Length = 0 Then
             ResultMessage("No Action Taken - Ready For User Input", 1, 5)
             Exit Sub
         End If
-        If Tst.Trim.ToUpper <> AdminPassword Then
+        If TypedPassword.Trim.ToUpper <> AdminPassword Then
             Xxint = Message2("Administrator Password Error", "Administrator Password Error, Please Try Again")
             PasswordCount += 1
             Exit Sub
